@@ -7,7 +7,7 @@ Imports DorvitraLib
 
 Public Class Form12
 
-    Private Trace As DorvitraTracer
+    Private Trace As PgnLib.PgnTracer
     Private MyParent As Form
     Private KnCore As KnCore
     Private Prop As KnProperty

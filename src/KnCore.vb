@@ -996,7 +996,7 @@ Public Class KnCore
             vName = "img-" _
                 & Year(vNow).ToString("D4") _
                 & Month(vNow).ToString("D2") _
-                & Day(vNow).ToString("D2") _
+                & DateAndTime.Day(vNow).ToString("D2") _
                 & Hour(vNow).ToString("D2") _
                 & Minute(vNow).ToString("D2") _
                 & Second(vNow).ToString("D2")
