@@ -1009,14 +1009,14 @@ Public Class KnCore
         vExt = vMyText(8)
 
         ' Try to create the directory.
-        If vPath.LastIndexOf("\") <> vPath.Length - 1 Then
-            vPath = vPath & "\"
+        If vPath.LastIndexOf(IO.Path.DirectorySeparatorChar) <> vPath.Length - 1 Then
+            vPath = vPath & IO.Path.DirectorySeparatorChar
         End If
         System.IO.Directory.CreateDirectory(vPath & "screen")
 
         ' vMyStream(8) must hold an ImageFormat, and vMyText(8) is the extension that goes with
         ' it.
-        picture.Image.Save(vPath & "screen\" & vName & "." & vExt, CType(vType, System.Drawing.Imaging.ImageFormat))
+        picture.Image.Save(vPath & "screen" & IO.Path.DirectorySeparatorChar & vName & "." & vExt, CType(vType, System.Drawing.Imaging.ImageFormat))
 
     End Sub
 
