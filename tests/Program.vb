@@ -20,7 +20,7 @@ Friend Module Program
                 Catch ex As Exception
                     failure = ex
                 End Try
-                main.Close()
+                If Not main.IsDisposed Then main.Close()
             End Sub
         Dim thread As New Thread(
             Sub()
@@ -37,6 +37,22 @@ Friend Module Program
         thread.Start()
         thread.Join()
         If failure IsNot Nothing Then ExceptionDispatchInfo.Capture(failure).Throw()
+    End Sub
+
+    ''' <summary>A new empty folder for a run's output.</summary>
+    Function NewFolder() As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+        IO.Directory.CreateDirectory(path)
+        Return path
+    End Function
+
+    ''' <summary>Drives a run by its timer's tick handler, at most the given number of ticks,
+    ''' while the timer is on.</summary>
+    Sub Tick(ByVal main As app.Form01, ByVal ticks As Integer)
+        For i As Integer = 1 To ticks
+            If Not main.Timer1.Enabled Then Return
+            main.KnCore.timer01()
+        Next
     End Sub
 
 End Module
