@@ -118,7 +118,7 @@ Partial Class Form12
         Me.Label14a.MaximumSize = New System.Drawing.Size(80, 16)
         Me.Label14a.MinimumSize = New System.Drawing.Size(80, 16)
         Me.Label14a.Name = "Label14a"
-        Me.Label14a.Padding = New System.Windows.Forms.Padding(1, 2, 0, 2)
+        Me.Label14a.Padding = New System.Windows.Forms.Padding(1, 0, 0, 0)
         Me.Label14a.Size = New System.Drawing.Size(80, 16)
         Me.Label14a.TabIndex = 82
         '
@@ -144,7 +144,7 @@ Partial Class Form12
         Me.Label13a.MaximumSize = New System.Drawing.Size(240, 16)
         Me.Label13a.MinimumSize = New System.Drawing.Size(240, 16)
         Me.Label13a.Name = "Label13a"
-        Me.Label13a.Padding = New System.Windows.Forms.Padding(1, 2, 0, 2)
+        Me.Label13a.Padding = New System.Windows.Forms.Padding(1, 0, 0, 0)
         Me.Label13a.Size = New System.Drawing.Size(240, 16)
         Me.Label13a.TabIndex = 80
         '
