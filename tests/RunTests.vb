@@ -95,4 +95,17 @@ Public Class RunTests
             End Sub)
     End Sub
 
+    <Fact>
+    Public Sub TargetWindowThatIsNotThereDoesNotStart()
+        Program.Run(
+            Sub(main)
+                main.KnCore.KnProp.range = 1    ' 指定ウィンドウ, 全体: no window has that text
+                main.Button01.PerformClick()
+
+                Assert.Equal({main.KnCore.Message_01_1001}, Program.Messages)
+                Assert.Equal("実行", main.Button01.Text)
+                Assert.False(main.Timer1.Enabled)
+            End Sub)
+    End Sub
+
 End Class
