@@ -81,8 +81,6 @@ Public Class KnScreen
     ''' </summary>
     Public Shared Function CaptureShadow(ByRef rect As RECT, ByRef size As Single) As Bitmap
 
-        Dim hdc As IntPtr = GetDC(IntPtr.Zero)
-
         Dim srcW As Integer = rect.right - rect.left
         Dim srcH As Integer = rect.bottom - rect.top
 
@@ -91,6 +89,8 @@ Public Class KnScreen
 
         Dim bmp As New Bitmap(width, height)
         Dim clone As Graphics = Graphics.FromImage(bmp)
+
+        Dim hdc As IntPtr = GetDC(IntPtr.Zero)
 
         Dim capture As IntPtr = clone.GetHdc
         SetStretchBltMode(capture, 3)
@@ -113,8 +113,6 @@ Public Class KnScreen
     ''' </summary>
     Public Shared Function CaptureWindow(ByRef window As Long, ByRef size As Single) As Bitmap
 
-        Dim hdc As IntPtr = GetWindowDC(window)
-
         Dim rect As New RECT
         GetWindowRect(window, rect)
 
@@ -126,6 +124,8 @@ Public Class KnScreen
 
         Dim bmp As New Bitmap(width, height)
         Dim clone As Graphics = Graphics.FromImage(bmp)
+
+        Dim hdc As IntPtr = GetWindowDC(window)
 
         Dim capture As IntPtr = clone.GetHdc
         SetStretchBltMode(capture, 3)
@@ -147,13 +147,13 @@ Public Class KnScreen
 
         Dim window As IntPtr = GetForegroundWindow()
 
-        Dim hdc As IntPtr = GetWindowDC(window)
-
         Dim rect As New RECT
         GetWindowRect(window, rect)
 
         Dim bmp As New Bitmap(rect.right - rect.left, rect.bottom - rect.top)
         Dim clone As Graphics = Graphics.FromImage(bmp)
+
+        Dim hdc As IntPtr = GetWindowDC(window)
 
         Dim capture As IntPtr = clone.GetHdc
         BitBlt(capture, 0, 0, bmp.Width, bmp.Height, hdc, 0, 0, SRCCOPY)
