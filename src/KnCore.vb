@@ -312,6 +312,7 @@ Public Class KnCore
         Dim vMyStream As Object()
         Dim wiRate As Integer
         Dim wiTick As Integer
+        Dim vImage As Image
 
         Trace.print(tvTrace(0), "start")
 
@@ -367,7 +368,9 @@ Public Class KnCore
 
                 CycleCount = CycleCount + 1
 
+                vImage = KnForm.PictureBox1.Image
                 KnForm.PictureBox1.Image = KnScreen.CaptureScreen()
+                If vImage IsNot Nothing Then vImage.Dispose()
                 save_image(CycleCount, KnForm.PictureBox1)
 
                 If CycleCount >= vMyStream(2) Then
@@ -452,7 +455,9 @@ Public Class KnCore
                     ' The capture uses TgRect from the earlier step, not the target's current
                     ' position, because the target is hidden by now. vMyStream(10) is divided by
                     ' 100, so 100 gives a factor of 1.0.
+                    vImage = KnForm.PictureBox1.Image
                     KnForm.PictureBox1.Image = KnScreen.CaptureShadow(TgRect, CSng(vMyStream(10) / 100))
+                    If vImage IsNot Nothing Then vImage.Dispose()
                     save_image(CycleCount, KnForm.PictureBox1)
 
                     '----------------------------------------------------------
@@ -535,7 +540,9 @@ Public Class KnCore
                     CycleCount = CycleCount + 1
                     ExecState = 2
 
+                    vImage = KnForm.PictureBox1.Image
                     KnForm.PictureBox1.Image = KnScreen.CaptureShadow(TgRect, CSng(vMyStream(10) / 100))
+                    If vImage IsNot Nothing Then vImage.Dispose()
                     save_image(CycleCount, KnForm.PictureBox1)
 
                     '----------------------------------------------------------
@@ -578,7 +585,9 @@ Public Class KnCore
 
                     ' The normal mode captures the window by its handle, so the target is shown
                     ' again at wiRate - 2 ticks but never hidden.
+                    vImage = KnForm.PictureBox1.Image
                     KnForm.PictureBox1.Image = KnScreen.CaptureWindow(TgWindow, CSng(vMyStream(10) / 100))
+                    If vImage IsNot Nothing Then vImage.Dispose()
                     save_image(CycleCount, KnForm.PictureBox1)
 
                     '------------------------------------------------------------------
