@@ -186,8 +186,8 @@ Public Class Form11
 
     End Sub
 
-    Private Sub Button22_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
-        Dim id() As String = New String() {"Button22.Click", ""}
+    Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
+        Dim id() As String = New String() {"Button24.Click", ""}
         Trace.print(id(0), "start")
 
         FolderDialog11.Description = "保存先選択"
