@@ -17,7 +17,6 @@ Public Class KnScreen
     Private Const SRCCOPY As Integer = &HCC0020
     ''' <summary>
     ''' This mode drops rows and columns instead of blending them, so shrinking is fast but coarse.
-    ''' The literal 3 passed to SetStretchBltMode below is this same value.
     ''' </summary>
     Private Const COLORONCOLOR As Integer = 3
 
@@ -93,7 +92,7 @@ Public Class KnScreen
         Dim hdc As IntPtr = GetDC(IntPtr.Zero)
 
         Dim capture As IntPtr = clone.GetHdc
-        SetStretchBltMode(capture, 3)
+        SetStretchBltMode(capture, COLORONCOLOR)
         ' The copy reads from the screen DC, so any window lying over the region appears in the
         ' image.
         StretchBlt(capture, 0, 0, bmp.Width, bmp.Height, hdc, rect.left, rect.top, srcW, srcH, SRCCOPY)
@@ -128,7 +127,7 @@ Public Class KnScreen
         Dim hdc As IntPtr = GetWindowDC(window)
 
         Dim capture As IntPtr = clone.GetHdc
-        SetStretchBltMode(capture, 3)
+        SetStretchBltMode(capture, COLORONCOLOR)
         StretchBlt(capture, 0, 0, bmp.Width, bmp.Height, hdc, 0, 0, srcW, srcH, SRCCOPY)
 
         clone.ReleaseHdc(capture)
