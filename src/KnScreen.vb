@@ -56,15 +56,15 @@ Public Class KnScreen
         Dim height As Integer = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height
 
         Dim bmp As New Bitmap(width, height)
-        Dim clone As Graphics = Graphics.FromImage(bmp)
+        Dim canvas As Graphics = Graphics.FromImage(bmp)
 
         ' GetHdc locks the Graphics. ReleaseHdc must come before Dispose or any further GDI+
         ' drawing.
-        Dim capture As IntPtr = clone.GetHdc
+        Dim capture As IntPtr = canvas.GetHdc
         BitBlt(capture, 0, 0, bmp.Width, bmp.Height, hdc, 0, 0, SRCCOPY)
 
-        clone.ReleaseHdc(capture)
-        clone.Dispose()
+        canvas.ReleaseHdc(capture)
+        canvas.Dispose()
 
         ' The screen DC came from GetDC with a zero handle, so it is released with the same zero
         ' handle.
@@ -87,18 +87,18 @@ Public Class KnScreen
         Dim height As Integer = srcH * size
 
         Dim bmp As New Bitmap(width, height)
-        Dim clone As Graphics = Graphics.FromImage(bmp)
+        Dim canvas As Graphics = Graphics.FromImage(bmp)
 
         Dim hdc As IntPtr = GetDC(IntPtr.Zero)
 
-        Dim capture As IntPtr = clone.GetHdc
+        Dim capture As IntPtr = canvas.GetHdc
         SetStretchBltMode(capture, COLORONCOLOR)
         ' The copy reads from the screen DC, so any window lying over the region appears in the
         ' image.
         StretchBlt(capture, 0, 0, bmp.Width, bmp.Height, hdc, rect.left, rect.top, srcW, srcH, SRCCOPY)
 
-        clone.ReleaseHdc(capture)
-        clone.Dispose()
+        canvas.ReleaseHdc(capture)
+        canvas.Dispose()
 
         ReleaseDC(IntPtr.Zero, hdc)
 
@@ -122,16 +122,16 @@ Public Class KnScreen
         Dim height As Integer = srcH * size
 
         Dim bmp As New Bitmap(width, height)
-        Dim clone As Graphics = Graphics.FromImage(bmp)
+        Dim canvas As Graphics = Graphics.FromImage(bmp)
 
         Dim hdc As IntPtr = GetWindowDC(window)
 
-        Dim capture As IntPtr = clone.GetHdc
+        Dim capture As IntPtr = canvas.GetHdc
         SetStretchBltMode(capture, COLORONCOLOR)
         StretchBlt(capture, 0, 0, bmp.Width, bmp.Height, hdc, 0, 0, srcW, srcH, SRCCOPY)
 
-        clone.ReleaseHdc(capture)
-        clone.Dispose()
+        canvas.ReleaseHdc(capture)
+        canvas.Dispose()
 
         ReleaseDC(window, hdc)
 
@@ -150,15 +150,15 @@ Public Class KnScreen
         GetWindowRect(window, rect)
 
         Dim bmp As New Bitmap(rect.right - rect.left, rect.bottom - rect.top)
-        Dim clone As Graphics = Graphics.FromImage(bmp)
+        Dim canvas As Graphics = Graphics.FromImage(bmp)
 
         Dim hdc As IntPtr = GetWindowDC(window)
 
-        Dim capture As IntPtr = clone.GetHdc
+        Dim capture As IntPtr = canvas.GetHdc
         BitBlt(capture, 0, 0, bmp.Width, bmp.Height, hdc, 0, 0, SRCCOPY)
 
-        clone.ReleaseHdc(capture)
-        clone.Dispose()
+        canvas.ReleaseHdc(capture)
+        canvas.Dispose()
 
         ReleaseDC(window, hdc)
 
