@@ -832,7 +832,7 @@ Public Class KnCore
 
 #Region "#### メソッド（ウィンドウ制御） ####"
 
-    Private Sub show_window(ByRef window As Long)
+    Private Sub show_window(ByRef window As IntPtr)
         Dim wb As Boolean
         Const tc_section As String = "show_window"
 
@@ -840,25 +840,25 @@ Public Class KnCore
 
         Trace.print(tvTrace(0), "done")
 
-        wb = IsIconic(CType(window, IntPtr))
+        wb = IsIconic(window)
         Trace.print(tvTrace(0), "target window - isIconic=" & wb.ToString)
 
         ' ShowWindow with WIN_SHOW does not restore a minimized window, so the window is opened
         ' from the icon first.
-        If (IsIconic(CType(window, IntPtr))) Then
+        If (IsIconic(window)) Then
             Trace.print(tvTrace(0), "target window - openIcon")
-            OpenIcon(CType(window, IntPtr))
+            OpenIcon(window)
         End If
 
-        ShowWindow(CType(window, IntPtr), WIN_SHOW)
+        ShowWindow(window, WIN_SHOW)
 
         ' send_key uses SendKeys, which goes to the foreground window, so the target must be
         ' brought to the front before keys are sent.
-        SetForegroundWindow(CType(window, IntPtr))
+        SetForegroundWindow(window)
 
     End Sub
 
-    Private Sub hide_window(ByRef window As Long)
+    Private Sub hide_window(ByRef window As IntPtr)
 
         Const tc_section As String = "hide_window"
 
@@ -866,11 +866,11 @@ Public Class KnCore
 
         Trace.print(tvTrace(0), "done")
 
-        ShowWindow(CType(window, IntPtr), WIN_HIDE)
+        ShowWindow(window, WIN_HIDE)
 
     End Sub
 
-    Private Sub kill_window(ByRef window As Long)
+    Private Sub kill_window(ByRef window As IntPtr)
 
         Const tc_section As String = "kill_window"
 
@@ -878,11 +878,11 @@ Public Class KnCore
 
         Trace.print(tvTrace(0), "done")
 
-        PostMessage(CType(window, IntPtr), WM_CLOSE, 0, Nothing)
+        PostMessage(window, WM_CLOSE, 0, Nothing)
 
     End Sub
 
-    Private Sub bind_window(ByRef window As Long)
+    Private Sub bind_window(ByRef window As IntPtr)
 
         Const tc_section As String = "bind_window"
 
@@ -893,11 +893,11 @@ Public Class KnCore
         '----------------------------------------------------------
         ' 対象ウィンドウの画面描画をロック
         '----------------------------------------------------------
-        PostMessage(CType(window, IntPtr), WM_SETREDRAW, 0, Nothing)
+        PostMessage(window, WM_SETREDRAW, 0, Nothing)
 
     End Sub
 
-    Private Sub unbind_window(ByRef window As Long)
+    Private Sub unbind_window(ByRef window As IntPtr)
 
         Const tc_section As String = "unbind_window"
 
@@ -908,11 +908,11 @@ Public Class KnCore
         '----------------------------------------------------------
         ' 部分画面を再描画
         '----------------------------------------------------------
-        PostMessage(CType(window, IntPtr), WM_SETREDRAW, 1, Nothing)
+        PostMessage(window, WM_SETREDRAW, 1, Nothing)
 
     End Sub
 
-    Private Sub spread_window(ByRef window As Long)
+    Private Sub spread_window(ByRef window As IntPtr)
 
         Const tc_section As String = "spread_window"
         Dim tvTrace() As String = {tc_section, ""}
@@ -926,15 +926,15 @@ Public Class KnCore
         vWidth = Screen.PrimaryScreen.Bounds.Width
         vHeight = Screen.PrimaryScreen.Bounds.Height
 
-        GetWindowRect(CType(window, IntPtr), SpRect)
+        GetWindowRect(window, SpRect)
         vSpreadWidth = SpRect.right - SpRect.left
         vSpreadHeight = SpRect.bottom - SpRect.top
 
-        MoveWindow(CType(window, IntPtr), 0, 0, vWidth, vHeight, True)
+        MoveWindow(window, 0, 0, vWidth, vHeight, True)
 
     End Sub
 
-    Private Sub narrow_window(ByRef window As Long)
+    Private Sub narrow_window(ByRef window As IntPtr)
 
         Const tc_section As String = "narrow_window"
 
@@ -947,7 +947,7 @@ Public Class KnCore
         vSpreadWidth = SpRect.right - SpRect.left
         vSpreadHeight = SpRect.bottom - SpRect.top
 
-        MoveWindow(CType(window, IntPtr), SpRect.left, SpRect.top, vSpreadWidth, vSpreadHeight, True)
+        MoveWindow(window, SpRect.left, SpRect.top, vSpreadWidth, vSpreadHeight, True)
 
     End Sub
 

@@ -110,7 +110,7 @@ Public Class KnScreen
     ''' The window DC puts the window's top-left corner, frame included, at 0,0. GetWindowRect is
     ''' used only for the size.
     ''' </summary>
-    Public Shared Function CaptureWindow(ByRef window As Long, ByRef size As Single) As Bitmap
+    Public Shared Function CaptureWindow(ByRef window As IntPtr, ByRef size As Single) As Bitmap
 
         Dim rect As New RECT
         GetWindowRect(window, rect)
