@@ -893,7 +893,7 @@ Public Class KnCore
         '----------------------------------------------------------
         ' 対象ウィンドウの画面描画をロック
         '----------------------------------------------------------
-        PostMessage(window, WM_SETREDRAW, 0, Nothing)
+        PostMessage(window, WM_SETREDRAW, Win32False, Nothing)
 
     End Sub
 
@@ -908,7 +908,7 @@ Public Class KnCore
         '----------------------------------------------------------
         ' 部分画面を再描画
         '----------------------------------------------------------
-        PostMessage(window, WM_SETREDRAW, 1, Nothing)
+        PostMessage(window, WM_SETREDRAW, Win32True, Nothing)
 
     End Sub
 
