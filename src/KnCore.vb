@@ -137,7 +137,7 @@ Public Class KnCore
     Private ScreenWidth As Integer = Screen.PrimaryScreen.Bounds.Width
     Private ScreenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
 
-    ' *** ア付加プロパティ部 ****
+    ' *** 付加プロパティ部 ****
 
     Private PgnLicence As New PgnLib.PgnLicense
 
@@ -357,8 +357,7 @@ Public Class KnCore
             ElseIf (ExecClock = (wiRate - (wiTick * 2))) Then
 
                 '--------------------------------------------------------------
-                ' ６：要素
-                ' タイミング最適化要素
+                ' タイミング最適化
                 '--------------------------------------------------------------
                 If (KnProp.disp = 0) Then
                     hide_window(MyWindow)
@@ -416,8 +415,7 @@ Public Class KnCore
 
                 ElseIf (ExecClock = (wiRate - (wiTick * 3))) Then
                     '--------------------------------------------------------------
-                    ' ２：要素
-                    ' タイミング最適化要素
+                    ' タイミング最適化
                     '--------------------------------------------------------------
                     If ExecState = 2 Then
                         '----------------------------------------------------------
@@ -505,8 +503,7 @@ Public Class KnCore
                 ElseIf (ExecClock = ((wiRate - (wiTick * 4)))) Then
 
                     '----------------------------------------------------------
-                    ' ２：要素
-                    ' タイミング最適化要素
+                    ' タイミング最適化
                     '----------------------------------------------------------
                     If ExecState = 2 Then
                         send_key()
@@ -591,7 +588,6 @@ Public Class KnCore
                     save_image(CycleCount, KnForm.PictureBox1)
 
                     '------------------------------------------------------------------
-                    ' ９：要素
                     ' 最終サイクルでキャプチャした後に対象ウィンドウを復活
                     ' 切れている可能性が高いため排除。
                     '------------------------------------------------------------------
@@ -602,8 +598,7 @@ Public Class KnCore
 
                     Else
 
-                        ' ７：要素
-                        ' タイミング最適化要素
+                        ' タイミング最適化
                         System.Threading.Thread.Sleep(100)
 
                         '--------------------------------------------------------------
