@@ -815,9 +815,9 @@ Public Class KnCore
         KnForm.Label22.Text = CycleCount.ToString("D3") & "/" & DirectCast(vMyStream(2), Integer).ToString("D3")
         '経過秒数
         KnForm.Label23.Text = (ExecClock \ 1000).ToString("D1") & "/" & DirectCast(vMyStream(3), Integer).ToString("D1")
-        '秒数レート
+        '取得後の操作
         KnForm.Label24.Text = vMyText(4)
-        '秒数レート
+        '術(方式)
         KnForm.Label25.Text = vMyText(5)
 
     End Sub
