@@ -309,7 +309,7 @@ Public Class KnCore
 
         Dim tvTrace() As String = {tc_section, ""}
 
-        Dim vMyStream As Object()
+        Dim vMyData As Object()
         Dim wiRate As Integer
         Dim wiTick As Integer
         Dim vImage As Image
@@ -319,12 +319,12 @@ Public Class KnCore
         ExecClock = ExecClock + 500
 
         ' システムの設定値
-        vMyStream = KnProp.data
+        vMyData = KnProp.data
 
-        ' vMyStream(3) is the cycle length in seconds. wiTick is one eighth of it and sets the
+        ' vMyData(3) is the cycle length in seconds. wiTick is one eighth of it and sets the
         ' spacing of the steps before the capture. Example: 8 s gives wiRate 8000 and wiTick 1000,
         ' so steps fall at 4000, 5000, 6000, 7000 and 8000.
-        wiRate = CInt(vMyStream(3) * 1000)
+        wiRate = CInt(vMyData(3) * 1000)
         wiTick = wiRate \ 8
 
         Trace.print(tvTrace(0), "clock=" & wiRate.ToString & " tick=" & wiTick.ToString)
@@ -372,7 +372,7 @@ Public Class KnCore
                 If vImage IsNot Nothing Then vImage.Dispose()
                 save_image(CycleCount, KnForm.PictureBox1)
 
-                If CycleCount >= vMyStream(2) Then
+                If CycleCount >= vMyData(2) Then
 
                     exec_stop()
                     exec_finalize()
@@ -451,10 +451,10 @@ Public Class KnCore
                     ExecState = 2
 
                     ' The capture uses TgRect from the earlier step, not the target's current
-                    ' position, because the target is hidden by now. vMyStream(10) is divided by
+                    ' position, because the target is hidden by now. vMyData(10) is divided by
                     ' 100, so 100 gives a factor of 1.0.
                     vImage = KnForm.PictureBox1.Image
-                    KnForm.PictureBox1.Image = KnScreen.CaptureShadow(TgRect, CSng(vMyStream(10) / 100))
+                    KnForm.PictureBox1.Image = KnScreen.CaptureShadow(TgRect, CSng(vMyData(10) / 100))
                     If vImage IsNot Nothing Then vImage.Dispose()
                     save_image(CycleCount, KnForm.PictureBox1)
 
@@ -463,7 +463,7 @@ Public Class KnCore
                     '----------------------------------------------------------
                     unbind_window(TgWindow)
 
-                    If CycleCount >= vMyStream(2) Then
+                    If CycleCount >= vMyData(2) Then
 
                         exec_stop()
                         exec_finalize()
@@ -538,7 +538,7 @@ Public Class KnCore
                     ExecState = 2
 
                     vImage = KnForm.PictureBox1.Image
-                    KnForm.PictureBox1.Image = KnScreen.CaptureShadow(TgRect, CSng(vMyStream(10) / 100))
+                    KnForm.PictureBox1.Image = KnScreen.CaptureShadow(TgRect, CSng(vMyData(10) / 100))
                     If vImage IsNot Nothing Then vImage.Dispose()
                     save_image(CycleCount, KnForm.PictureBox1)
 
@@ -583,7 +583,7 @@ Public Class KnCore
                     ' The normal mode captures the window by its handle, so the target is shown
                     ' again at wiRate - 2 ticks but never hidden.
                     vImage = KnForm.PictureBox1.Image
-                    KnForm.PictureBox1.Image = KnScreen.CaptureWindow(TgWindow, CSng(vMyStream(10) / 100))
+                    KnForm.PictureBox1.Image = KnScreen.CaptureWindow(TgWindow, CSng(vMyData(10) / 100))
                     If vImage IsNot Nothing Then vImage.Dispose()
                     save_image(CycleCount, KnForm.PictureBox1)
 
@@ -591,7 +591,7 @@ Public Class KnCore
                     ' 最終サイクルでキャプチャした後に対象ウィンドウを復活
                     ' 切れている可能性が高いため排除。
                     '------------------------------------------------------------------
-                    If CycleCount >= vMyStream(2) Then
+                    If CycleCount >= vMyData(2) Then
 
                         exec_stop()
                         exec_finalize()
@@ -800,21 +800,21 @@ Public Class KnCore
         Const tc_section As String = "display"
 
         Dim tvTrace() As String = {tc_section, ""}
-        Dim vMyStream As Object()
+        Dim vMyData As Object()
         Dim vMyText As String()
 
         Trace.print(tvTrace(0), "done")
 
         ' システムの設定値
-        vMyStream = KnProp.data
+        vMyData = KnProp.data
         vMyText = KnProp.text
 
         'プロセステクスト
         KnForm.Label21.Text = vMyText(1)
         'サイクルカウント
-        KnForm.Label22.Text = CycleCount.ToString("D3") & "/" & DirectCast(vMyStream(2), Integer).ToString("D3")
+        KnForm.Label22.Text = CycleCount.ToString("D3") & "/" & DirectCast(vMyData(2), Integer).ToString("D3")
         '経過秒数
-        KnForm.Label23.Text = (ExecClock \ 1000).ToString("D1") & "/" & DirectCast(vMyStream(3), Integer).ToString("D1")
+        KnForm.Label23.Text = (ExecClock \ 1000).ToString("D1") & "/" & DirectCast(vMyData(3), Integer).ToString("D1")
         '取得後の操作
         KnForm.Label24.Text = vMyText(4)
         '術(方式)
@@ -952,19 +952,19 @@ Public Class KnCore
         Const tc_section As String = "send_key"
 
         Dim tvTrace() As String = {tc_section, ""}
-        Dim vMyStream As Object()
+        Dim vMyData As Object()
 
         Trace.print(tvTrace(0), "done")
 
         ' システムの設定値
-        vMyStream = KnProp.data
+        vMyData = KnProp.data
 
         ' アクション: キー信号送信
         If (KnProp.action <> 0) Then
             ' The value uses SendKeys syntax. SendWait returns only after the keys have been
             ' processed.
-            SendKeys.SendWait(CStr(vMyStream(4)))
-            Trace.print(tvTrace(0), "send - key=" + vMyStream(4))
+            SendKeys.SendWait(CStr(vMyData(4)))
+            Trace.print(tvTrace(0), "send - key=" + vMyData(4))
         End If
 
     End Sub
@@ -979,7 +979,7 @@ Public Class KnCore
         Dim vName As String
         Dim vPath As String
         Dim vExt As String
-        Dim vMyStream As Object()
+        Dim vMyData As Object()
         Dim vMyText As String()
         Dim vNow As DateTime
 
@@ -987,15 +987,15 @@ Public Class KnCore
 
         ' システムの設定値
         vMyText = KnProp.text
-        vMyStream = KnProp.data
+        vMyData = KnProp.data
 
         vPath = vMyText(11)
 
-        Trace.print(tvTrace(0), "----" + vMyStream(9) + "----")
+        Trace.print(tvTrace(0), "----" + vMyData(9) + "----")
 
         ' Date names are only accurate to the second, so two saves within the same second get the
         ' same file name.
-        If vMyStream(9) = "date" Then
+        If vMyData(9) = "date" Then
             vNow = Now
             vName = "img-" _
                 & Year(vNow).ToString("D4") _
@@ -1009,7 +1009,7 @@ Public Class KnCore
             vName = "img-" & page.ToString("D4")
         End If
 
-        vType = vMyStream(8)
+        vType = vMyData(8)
         vExt = vMyText(8)
 
         ' Try to create the directory.
@@ -1018,7 +1018,7 @@ Public Class KnCore
         End If
         System.IO.Directory.CreateDirectory(vPath & "screen")
 
-        ' vMyStream(8) must hold an ImageFormat, and vMyText(8) is the extension that goes with
+        ' vMyData(8) must hold an ImageFormat, and vMyText(8) is the extension that goes with
         ' it.
         picture.Image.Save(vPath & "screen" & IO.Path.DirectorySeparatorChar & vName & "." & vExt, CType(vType, System.Drawing.Imaging.ImageFormat))
 
