@@ -913,8 +913,6 @@ Public Class KnCore
         Dim tvTrace() As String = {tc_section, ""}
         Dim vWidth As Integer
         Dim vHeight As Integer
-        Dim vSpreadWidth As Integer
-        Dim vSpreadHeight As Integer
 
         Trace.print(tvTrace(0), "done")
 
@@ -922,8 +920,6 @@ Public Class KnCore
         vHeight = Screen.PrimaryScreen.Bounds.Height
 
         GetWindowRect(window, SpRect)
-        vSpreadWidth = SpRect.right - SpRect.left
-        vSpreadHeight = SpRect.bottom - SpRect.top
 
         MoveWindow(window, 0, 0, vWidth, vHeight, True)
 
@@ -975,10 +971,8 @@ Public Class KnCore
         Const tc_section As String = "save_image"
 
         Dim tvTrace() As String = {tc_section, ""}
-        Dim vType As Object
         Dim vName As String
         Dim vPath As String
-        Dim vExt As String
         Dim vMyData As Object()
         Dim vMyText As String()
         Dim vNow As DateTime
@@ -1009,9 +1003,6 @@ Public Class KnCore
             vName = "img-" & page.ToString("D4")
         End If
 
-        vType = vMyData(8)
-        vExt = vMyText(8)
-
         ' Try to create the directory.
         If vPath.LastIndexOf(IO.Path.DirectorySeparatorChar) <> vPath.Length - 1 Then
             vPath = vPath & IO.Path.DirectorySeparatorChar
@@ -1020,7 +1011,7 @@ Public Class KnCore
 
         ' vMyData(8) must hold an ImageFormat, and vMyText(8) is the extension that goes with
         ' it.
-        picture.Image.Save(vPath & "screen" & IO.Path.DirectorySeparatorChar & vName & "." & vExt, CType(vType, System.Drawing.Imaging.ImageFormat))
+        picture.Image.Save(vPath & "screen" & IO.Path.DirectorySeparatorChar & vName & "." & vMyText(8), CType(vMyData(8), System.Drawing.Imaging.ImageFormat))
 
     End Sub
 
