@@ -307,14 +307,12 @@ Public Class KnCore
         ' multiple of 500 is never reached.
         Const tc_section As String = "control"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
         Dim vMyData As Object()
         Dim wiRate As Integer
         Dim wiTick As Integer
         Dim vImage As Image
 
-        Trace.print(tvTrace(0), "start")
+        Trace.print(tc_section, "start")
 
         ExecClock = ExecClock + 500
 
@@ -327,7 +325,7 @@ Public Class KnCore
         wiRate = CInt(vMyData(3) * 1000)
         wiTick = wiRate \ 8
 
-        Trace.print(tvTrace(0), "clock=" & wiRate.ToString & " tick=" & wiTick.ToString)
+        Trace.print(tc_section, "clock=" & wiRate.ToString & " tick=" & wiTick.ToString)
 
         ' The timer stays off while this step runs. It is turned back on at the end only if the
         ' run is still active, so an exec_stop inside the step leaves it off.
@@ -654,9 +652,7 @@ Public Class KnCore
 
         Const tc_section As String = "exec_initialize"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         MyWindow = Process.GetCurrentProcess.MainWindowHandle
 
@@ -666,9 +662,7 @@ Public Class KnCore
 
         Const tc_section As String = "exec_finalize"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
 
         ' The hidden-window modes may stop while the target is hidden or not redrawing, so it is
@@ -696,12 +690,11 @@ Public Class KnCore
 
         Const tc_section As String = "exec_start"
 
-        Dim tvTrace() As String = {tc_section, ""}
         Dim objWindow As app.KnWindow
         Dim vModule As String
         Dim vTitle As String
 
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         If KnProp.range <> 0 Then
 
@@ -713,7 +706,7 @@ Public Class KnCore
             vTitle = KnProp.target
             vTitle = vTitle.Substring(vTitle.IndexOf(" : ") + 3)
 
-            Trace.print(tvTrace(0), "target window - class=" & vModule & " title=" & vTitle)
+            Trace.print(tc_section, "target window - class=" & vModule & " title=" & vTitle)
 
             objWindow = New app.KnWindow()
             TgWindow = objWindow.get_target(KnProp.target)
@@ -781,9 +774,7 @@ Public Class KnCore
 
         Const tc_section As String = "exec_stop"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         ExecState = 0
 
@@ -799,11 +790,10 @@ Public Class KnCore
 
         Const tc_section As String = "display"
 
-        Dim tvTrace() As String = {tc_section, ""}
         Dim vMyData As Object()
         Dim vMyText As String()
 
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         ' システムの設定値
         vMyData = KnProp.data
@@ -831,17 +821,15 @@ Public Class KnCore
         Dim wb As Boolean
         Const tc_section As String = "show_window"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         wb = IsIconic(window)
-        Trace.print(tvTrace(0), "target window - isIconic=" & wb.ToString)
+        Trace.print(tc_section, "target window - isIconic=" & wb.ToString)
 
         ' ShowWindow with WIN_SHOW does not restore a minimized window, so the window is opened
         ' from the icon first.
         If (IsIconic(window)) Then
-            Trace.print(tvTrace(0), "target window - openIcon")
+            Trace.print(tc_section, "target window - openIcon")
             OpenIcon(window)
         End If
 
@@ -857,9 +845,7 @@ Public Class KnCore
 
         Const tc_section As String = "hide_window"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         ShowWindow(window, WIN_HIDE)
 
@@ -869,9 +855,7 @@ Public Class KnCore
 
         Const tc_section As String = "kill_window"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         PostMessage(window, WM_CLOSE, 0, Nothing)
 
@@ -881,9 +865,7 @@ Public Class KnCore
 
         Const tc_section As String = "bind_window"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         '----------------------------------------------------------
         ' 対象ウィンドウの画面描画をロック
@@ -896,9 +878,7 @@ Public Class KnCore
 
         Const tc_section As String = "unbind_window"
 
-        Dim tvTrace() As String = {tc_section, ""}
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         '----------------------------------------------------------
         ' 部分画面を再描画
@@ -910,11 +890,10 @@ Public Class KnCore
     Private Sub spread_window(ByRef window As IntPtr)
 
         Const tc_section As String = "spread_window"
-        Dim tvTrace() As String = {tc_section, ""}
         Dim vWidth As Integer
         Dim vHeight As Integer
 
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         vWidth = Screen.PrimaryScreen.Bounds.Width
         vHeight = Screen.PrimaryScreen.Bounds.Height
@@ -929,11 +908,10 @@ Public Class KnCore
 
         Const tc_section As String = "narrow_window"
 
-        Dim tvTrace() As String = {tc_section, ""}
         Dim vSpreadWidth As Integer
         Dim vSpreadHeight As Integer
 
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         vSpreadWidth = SpRect.right - SpRect.left
         vSpreadHeight = SpRect.bottom - SpRect.top
@@ -947,10 +925,9 @@ Public Class KnCore
 
         Const tc_section As String = "send_key"
 
-        Dim tvTrace() As String = {tc_section, ""}
         Dim vMyData As Object()
 
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         ' システムの設定値
         vMyData = KnProp.data
@@ -960,7 +937,7 @@ Public Class KnCore
             ' The value uses SendKeys syntax. SendWait returns only after the keys have been
             ' processed.
             SendKeys.SendWait(CStr(vMyData(4)))
-            Trace.print(tvTrace(0), "send - key=" + vMyData(4))
+            Trace.print(tc_section, "send - key=" + vMyData(4))
         End If
 
     End Sub
@@ -970,14 +947,13 @@ Public Class KnCore
 
         Const tc_section As String = "save_image"
 
-        Dim tvTrace() As String = {tc_section, ""}
         Dim vName As String
         Dim vPath As String
         Dim vMyData As Object()
         Dim vMyText As String()
         Dim vNow As DateTime
 
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         ' システムの設定値
         vMyText = KnProp.text
@@ -985,7 +961,7 @@ Public Class KnCore
 
         vPath = vMyText(11)
 
-        Trace.print(tvTrace(0), "----" + vMyData(9) + "----")
+        Trace.print(tc_section, "----" + vMyData(9) + "----")
 
         ' Date names are only accurate to the second, so two saves within the same second get the
         ' same file name.
@@ -1019,15 +995,13 @@ Public Class KnCore
 
         Const tc_section As String = "check_kagenui"
 
-        Dim tvTrace() As String = {tc_section, ""}
 
-
-        Trace.print(tvTrace(0), "done")
+        Trace.print(tc_section, "done")
 
         ' Refreshes TgRect, which click02/click03 may have set for a window that has moved since.
         GetWindowRect(TgWindow, TgRect)
 
-        Trace.print(tvTrace(0), "rect - " & TgRect.right.ToString() & " " & TgRect.left.ToString() & " " & TgRect.bottom.ToString() & " " & TgRect.top.ToString())
+        Trace.print(tc_section, "rect - " & TgRect.right.ToString() & " " & TgRect.left.ToString() & " " & TgRect.bottom.ToString() & " " & TgRect.top.ToString())
 
         Dim vOrientation As String = "V"
 
