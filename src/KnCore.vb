@@ -818,13 +818,13 @@ Public Class KnCore
 #Region "#### メソッド（ウィンドウ制御） ####"
 
     Private Sub show_window(ByRef window As IntPtr)
-        Dim wb As Boolean
+        Dim vIconic As Boolean
         Const tc_section As String = "show_window"
 
         Trace.print(tc_section, "done")
 
-        wb = IsIconic(window)
-        Trace.print(tc_section, "target window - isIconic=" & wb.ToString)
+        vIconic = IsIconic(window)
+        Trace.print(tc_section, "target window - isIconic=" & vIconic.ToString)
 
         ' ShowWindow with WIN_SHOW does not restore a minimized window, so the window is opened
         ' from the icon first.
