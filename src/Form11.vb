@@ -65,8 +65,8 @@ Public Class Form11
             Next
         End If
 
-        Dim id() As String = New String() {"Form11.Load", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "Form11.Load"
+        Trace.print(id, "start")
 
         ' Setting ComboBox11 already runs formalize, but the lines below overwrite what it forced,
         ' so the constraints only hold after the formalize call at the end.
@@ -91,80 +91,80 @@ Public Class Form11
     End Sub
 
     Private Sub ComboBox11_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox11.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox11.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox11.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox12_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox12.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox12.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox12.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox13_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox13.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox13.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox13.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox14_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox14.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox14.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox14.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox15_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox15.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox15.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox15.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox16_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox16.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox16.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox16.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox17_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox17.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox17.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox17.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox21_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox21.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox21.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox21.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox22_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox22.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox22.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox22.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
     End Sub
 
     Private Sub ComboBox23_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBox23.SelectedIndexChanged
-        Dim id() As String = New String() {"ComboBox23.Changed", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "ComboBox23.Changed"
+        Trace.print(id, "start")
 
         '表示状態を整える
         formalize()
@@ -175,8 +175,8 @@ Public Class Form11
     ''' its title has not changed.
     ''' </summary>
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
-        Dim id() As String = New String() {"Button12.Click", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "Button12.Click"
+        Trace.print(id, "start")
 
         '現在選択している文字列(ウィンドウ名)を取り置きする
         Dim target As String = ComboBox12.Text
@@ -187,8 +187,8 @@ Public Class Form11
     End Sub
 
     Private Sub Button24_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button24.Click
-        Dim id() As String = New String() {"Button24.Click", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "Button24.Click"
+        Trace.print(id, "start")
 
         FolderDialog11.Description = "保存先選択"
         ' Browsing starts at the desktop root; on cancel the path box is left unchanged.
@@ -201,8 +201,8 @@ Public Class Form11
     End Sub
 
     Private Sub Button01_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button01.Click
-        Dim id() As String = New String() {"Button01.Click", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "Button01.Click"
+        Trace.print(id, "start")
 
         ' This is built in the same form as the listProcess entries so it can be matched; if this
         ' app's entry is not in the list, ComboBox12 stays at 0.
@@ -215,7 +215,7 @@ Public Class Form11
                 If (.SelectedIndex = 0) Then
                     Dim i As Integer
                     For i = 0 To .Items.Count - 1
-                        Trace.print(id(0), "[" & i.ToString() & "] " & .Items(i).ToString())
+                        Trace.print(id, "[" & i.ToString() & "] " & .Items(i).ToString())
                         If (.Items(i).Equals(this_process)) Then
                             .SelectedIndex = i
                         End If
@@ -244,8 +244,8 @@ Public Class Form11
     End Sub
 
     Private Sub Button02_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button02.Click
-        Dim id() As String = New String() {"Button02.Click", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "Button02.Click"
+        Trace.print(id, "start")
 
         ' Cancel writes nothing to Prop, so the next Load reselects the stored values and drops
         ' the edits made here.
@@ -259,8 +259,8 @@ Public Class Form11
     ''' index 0 stays selected; with duplicates the last match wins.
     ''' </summary>
     Private Sub listProcess(ByRef combo As ComboBox, ByRef target As String)
-        Dim id() As String = New String() {"listProcess", ""}
-        Trace.print(id(0), "start - target=" & target)
+        Const id As String = "listProcess"
+        Trace.print(id, "start - target=" & target)
 
         combo.Items.Clear()
         For Each txt In Prop.target_text
@@ -277,7 +277,7 @@ Public Class Form11
         combo.SelectedIndex = 0
         Dim i As Integer
         For i = 0 To combo.Items.Count - 1
-            Trace.print(id(0), "[" & i.ToString() & "] " & combo.Items(i).ToString())
+            Trace.print(id, "[" & i.ToString() & "] " & combo.Items(i).ToString())
             If (combo.Items(i).Equals(target)) Then
                 combo.SelectedIndex = i
             End If
@@ -290,8 +290,8 @@ Public Class Form11
     ''' index is set to the value it already has.
     ''' </summary>
     Private Sub formalize()
-        Dim id() As String = New String() {"formalize", ""}
-        Trace.print(id(0), "start")
+        Const id As String = "formalize"
+        Trace.print(id, "start")
 
         '範囲選択で[しない]の場合、指定ウィンドウを選択せず、アクティブウィンドウとする
         If ComboBox11.SelectedIndex = 0 Then
