@@ -39,8 +39,7 @@ Public Class Form12
 
     Private Sub Form12_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim KnWindow As KnWindow
-        Dim param() As String
-        param = New String() {"Form12.Load", ""}
+        Const param As String = "Form12.Load"
 
         ' Setup runs only on the first Load. The owner must be a Form01, since its KnCore, tracer
         ' and properties are used from here on.
@@ -55,7 +54,7 @@ Public Class Form12
             Me.Util = New DorvitraUtil()
         End If
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         Label13a.Text = Me.Prop.target
         ' Range 0 means the desktop. No window handle is fetched, so every edit and the change
@@ -98,7 +97,7 @@ Public Class Form12
 
         Label14a.Text = "表示"
         GetWindowRect(TgWindow, TgRect)
-        Trace.print(param(0), "rect - " & TgRect.right.ToString() & " " & TgRect.left.ToString() & " " & TgRect.bottom.ToString() & " " & TgRect.top.ToString())
+        Trace.print(param, "rect - " & TgRect.right.ToString() & " " & TgRect.left.ToString() & " " & TgRect.bottom.ToString() & " " & TgRect.top.ToString())
         ' The size is the difference of the edges, e.g. left 100 and right 900 give a width of
         ' 800.
         TextBox11a.Text = (TgRect.right - TgRect.left).ToString()
@@ -114,10 +113,9 @@ Public Class Form12
     End Sub
 
     Private Sub Button01_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button01.Click
-        Dim param() As String
-        param = New String() {"Button01.Click", ""}
+        Const param As String = "Button01.Click"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         Me.DialogResult = Windows.Forms.DialogResult.OK
         Me.Close()
@@ -132,10 +130,9 @@ Public Class Form12
         Dim height As Integer
         Dim top As Integer
         Dim left As Integer
-        Dim param() As String
-        param = New String() {"Button11.Click", ""}
+        Const param As String = "Button11.Click"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         ' And, not AndAlso, runs all four checks, so every bad field shows its own message and
         ' focus ends on the last failing box; the move happens only if all pass.
@@ -166,10 +163,9 @@ Public Class Form12
     ''' A failing value puts focus back in this box; the result is not used here.
     ''' </summary>
     Private Sub TextBox11a_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox11a.Leave
-        Dim param() As String
-        param = New String() {"TextBox11a.Leave", ""}
+        Const param As String = "TextBox11a.Leave"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         ' 数値チェック
         check_11a()
@@ -178,10 +174,9 @@ Public Class Form12
     End Sub
 
     Private Sub TextBox11b_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox11b.Leave
-        Dim param() As String
-        param = New String() {"TextBox11b.Leave", ""}
+        Const param As String = "TextBox11b.Leave"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         ' 数値チェック
         check_11b()
@@ -190,10 +185,9 @@ Public Class Form12
     End Sub
 
     Private Sub TextBox12a_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12a.Leave
-        Dim param() As String
-        param = New String() {"TextBox12a.Leave", ""}
+        Const param As String = "TextBox12a.Leave"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         ' 数値チェック
         check_12a()
@@ -202,10 +196,9 @@ Public Class Form12
     End Sub
 
     Private Sub TextBox12b_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TextBox12b.Leave
-        Dim param() As String
-        param = New String() {"TextBox12b.Leave", ""}
+        Const param As String = "TextBox12b.Leave"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         ' 数値チェック
         check_12b()
@@ -219,10 +212,9 @@ Public Class Form12
     ''' </summary>
     Private Function check_11a()
 
-        Dim param() As String
-        param = New String() {"check_11a", ""}
+        Const param As String = "check_11a"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         Dim obj As System.Windows.Forms.TextBox = TextBox11a
         Dim int_value As Integer = 0
@@ -251,10 +243,9 @@ Public Class Form12
         Return True
     End Function
     Private Function check_11b()
-        Dim param() As String
-        param = New String() {"check_11b", ""}
+        Const param As String = "check_11b"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         Dim obj As System.Windows.Forms.TextBox = TextBox11b
         Dim int_value As Integer = 0
@@ -281,10 +272,9 @@ Public Class Form12
         Return True
     End Function
     Private Function check_12a()
-        Dim param() As String
-        param = New String() {"check_12a", ""}
+        Const param As String = "check_12a"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         Dim obj As System.Windows.Forms.TextBox = TextBox12a
         Dim int_value As Integer = 0
@@ -312,10 +302,9 @@ Public Class Form12
         Return True
     End Function
     Private Function check_12b()
-        Dim param() As String
-        param = New String() {"check_12b", ""}
+        Const param As String = "check_12b"
 
-        Trace.print(param(0), "start")
+        Trace.print(param, "start")
 
         Dim obj As System.Windows.Forms.TextBox = TextBox12b
         Dim int_value As Integer = 0
