@@ -210,7 +210,7 @@ Public Class Form12
     ''' Returns True when the value is in range; otherwise it shows a message, refocuses the box and
     ''' returns False.
     ''' </summary>
-    Private Function check_11a()
+    Private Function check_11a() As Boolean
 
         Const param As String = "check_11a"
 
@@ -242,7 +242,7 @@ Public Class Form12
 
         Return True
     End Function
-    Private Function check_11b()
+    Private Function check_11b() As Boolean
         Const param As String = "check_11b"
 
         Trace.print(param, "start")
@@ -271,7 +271,7 @@ Public Class Form12
 
         Return True
     End Function
-    Private Function check_12a()
+    Private Function check_12a() As Boolean
         Const param As String = "check_12a"
 
         Trace.print(param, "start")
@@ -301,7 +301,7 @@ Public Class Form12
 
         Return True
     End Function
-    Private Function check_12b()
+    Private Function check_12b() As Boolean
         Const param As String = "check_12b"
 
         Trace.print(param, "start")

@@ -991,7 +991,7 @@ Public Class KnCore
 
     End Sub
 
-    Private Function check_kagenui()
+    Private Function check_kagenui() As Integer
 
         Const tc_section As String = "check_kagenui"
 
